@@ -1,0 +1,240 @@
+Option Strict Off
+Option Explicit On 
+Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+        Dim strmanifest, strMe, strExe As String
+        Dim intDotLoc As Integer
+
+        strMe = System.Windows.Forms.Application.ExecutablePath
+        ' The executable's leaf name is taken from its full path. For example, "C:\Tools\zx.exe"
+        ' has its last "\" at 8, so the name starts at 9 and strExe is "zx.exe".
+        intDotLoc = strMe.LastIndexOf("\")
+        intDotLoc = intDotLoc + 1
+        strExe = strMe.Substring(intDotLoc, strMe.Length - intDotLoc)
+        ' strmanifest is a bare file name, so both the existence check and the write resolve
+        ' against the current directory.
+        strmanifest = strExe & ".manifest"
+        If System.IO.File.Exists(strmanifest) Then
+            Dim strAnswer As String 'We exit....if we have a .manifest file.
+            strAnswer = "Y"
+            'This code REQUIRES a zxpicreaper.exe.manifest file to exist in order to
+            'run. Can give Progress a better UI look.
+            'Here I have taken it upon myself to create a Zxpicreaper.exe.manifest file,
+            'with this code, if it didn't already exist.
+        Else
+            FileOpen(1, strmanifest, OpenMode.Binary)
+            FilePut(1, "<?xml version='1.0' encoding='UTF-8' standalone='yes'?>" & vbCrLf)
+            FilePut(1, "<assembly xmlns='urn:schemas-microsoft-com:asm.v1' manifestVersion='1.0'>" & vbCrLf)
+            FilePut(1, "<assemblyIdentity version='1.0.0.0' processorArchitecture='X86' name='zx.exe' type='win32' />" & vbCrLf)
+            FilePut(1, "<description>zxapplication</description>" & vbCrLf)
+            FilePut(1, "<dependency>" & vbCrLf)
+            FilePut(1, "<dependentAssembly>" & vbCrLf)
+            FilePut(1, "<assemblyIdentity type='win32' name='Microsoft.Windows.Common-Controls' version='6.0.0.0' processorArchitecture='X86' publicKeyToken='6595b64144ccf1df' language='*' />" & vbCrLf)
+            FilePut(1, "</dependentAssembly>" & vbCrLf)
+            FilePut(1, "</dependency>" & vbCrLf)
+            FilePut(1, "</assembly>" & vbCrLf)
+            FileClose(1)
+            ' A manifest is read only when a process starts, so a new instance is launched by name
+            ' and this one ends.
+            Shell(strExe, AppWinStyle.NormalFocus, False)
+            End
+        End If
+    End Sub
+
+    <STAThread()> Public Shared Sub Main()
+        Application.Run(New frmMain)
+    End Sub
+
+    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
+        ' These strings must match the Tag values set on the toolbar buttons in the designer.
+        Select Case e.Button.Tag
+            Case "tbGather"
+                CT.frmMain = Me
+                Call GatherLinks()
+            Case "tbSave"
+                Call DownLoad()
+            Case "tbStopSave"
+                MsgBox("Cancel Save Routine")
+            Case "tbClear"
+                ImageList.Items.Clear()
+            Case "tbCount"
+                Dim strMessage As String
+                strMessage = "You Have " & ImageList.Items.Count & " Links Gathered"
+                MsgBox(strMessage, 0, "ZXpicReaper")
+            Case "tbAbout"
+                MsgBox("ZXpicReaper Version 2.0" & vbCr & vbCr & "Copyright 2002, Chris Doe", 0, "ZXpicReaper")
+            Case "tbHelp"
+                Help.ShowHelp(Me, "zxpicreaper.chm")
+            Case "tbExit"
+                If ImageList.Items.Count <> 0 Then
+                    Dim Msg As String
+                    Dim Style As Integer
+                    Dim Title As String
+                    Dim Response As Microsoft.VisualBasic.MsgBoxResult
+                    ' Define message.
+                    Msg = "You Have Not Downloaded all Gathered Links." & vbCr & "Do You Want to Exit and Lose the Links?"
+                    ' Define buttons and other characteristics.
+                    Style = 4
+                    Title = "ZXpicReaper"
+                    ' Display message.
+                    Response = MsgBox(Msg, Style, Title)
+                    ' Style 4 is MsgBoxStyle.YesNo, so only Yes or No can come back.
+                    If Response = MsgBoxResult.Yes Then    ' User chose Yes.
+                        End
+                    Else    ' User chose No.
+                        txtURL.Select()
+                    End If
+                Else
+                    End
+                End If
+        End Select
+    End Sub
+    Private Sub GatherLinks()
+
+        If txtURL.Text = ("") Then
+            MsgBox("You Have Not Entered a URL", MsgBoxStyle.ApplicationModal, "ZXpicReaper")
+            Exit Sub
+        End If
+
+        If UCase(Microsoft.VisualBasic.Left(txtURL.Text, 7)) <> "HTTP://" Then
+            txtURL.Text = "http://" & txtURL.Text
+        End If
+
+        Box1.Text = ""
+
+        ' temp.zxr is overwritten on every gather and loaded as plain text, so the raw page source
+        ' is what gets parsed for anchors.
+        WebClient1.DownloadFile(txtURL.Text, "temp.zxr")
+        Box1.LoadFile("temp.zxr", RichTextBoxStreamType.PlainText)
+        StripAnchors()
+
+        Dim I As Integer
+        ' The loop runs backwards so that removing an item does not shift the indexes still to be
+        ' visited.
+        For I = AnchorList.Items.Count - 1 To 0 Step -1
+            ' Only the last four characters are compared, so ".jpeg" is matched as "jpeg". For
+            ' example, "x/a.JPEG" gives "JPEG", which LCase turns into "jpeg".
+            Dim varExtension As String = Microsoft.VisualBasic.Right(AnchorList.Items(I), 4)
+            If LCase(varExtension) <> ".jpg" And LCase(varExtension) <> "jpeg" And LCase(varExtension) <> ".gif" Then
+                AnchorList.Items.Remove(AnchorList.Items(I))
+            End If
+        Next I
+
+        If AnchorList.Items.Count = 0 Then
+            MsgBox("No Valid Links were Found", MsgBoxStyle.ApplicationModal, "ZXpicReaper")
+            Exit Sub
+        End If
+
+        Call NormalizeURL()
+
+    End Sub
+
+    Private Sub Label1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
+        Dim varPath As String = ""
+        Dim dlgResult As DialogResult
+        dlgResult = SaveFileDialog1.ShowDialog()
+
+        If dlgResult = DialogResult.OK Then
+            varPath = SaveFileDialog1.FileName
+            FindLastSlash(varPath, "F")
+            lblDownFolder.Text = Microsoft.VisualBasic.Left(varPath, ReturnPos)
+            ' Only the folder part of the chosen path is kept. It goes to the VB registry
+            ' settings, which frmMain_Load reads back.
+            SaveSetting("ZXpicReaper", "Paths", "DownFolder", lblDownFolder.Text)
+        End If
+
+    End Sub
+
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Top = 20
+        Me.Left = 20
+        lblDownFolder.Text = GetSetting("ZXpicReaper", "Paths", "DownFolder", "C:\")
+    End Sub
+
+    Private Sub ImageList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImageList.DoubleClick
+        Dim SelectedIndex As Integer
+
+        SelectedIndex = ImageList.SelectedIndex
+        If ImageList.Items.Count = 0 Then
+            MsgBox("You Have Not Gathered any Links", MsgBoxStyle.ApplicationModal, "ZXpicReaper")
+            Exit Sub
+        End If
+
+        ' One preview form is created and then reused for every later double-click.
+        If CT.frmPreview Is Nothing Then
+            CT.frmPreview = New frmPreview()
+        End If
+
+        CT.frmPreview.Show()
+        CT.frmPreview.PreviewBrowser.Navigate(ImageList.Items(SelectedIndex))
+
+    End Sub
+
+    Private Sub DownLoad()
+        Dim strSource As String = "" 'Will hold a parsed individual image (return) from Images Array
+        Dim strtarget As String = ""
+        Dim strFile As String = "" 'Will hold a filename within image (return) str returned for saving 
+        Dim I As Integer 'counter
+        Dim intPeriodLoc As Integer = 0 'will hold location of . for separating the file extension...Where . is
+
+        If ImageList.Items.Count = 0 Then
+            MsgBox("You Have Not Gathered any Links to Download", MsgBoxStyle.ApplicationModal, "ZXpicReaper")
+            Exit Sub
+        End If
+        'We are going to step through the list backwards
+        'because as we remove successful downloads, the count
+        'that determines the end of the For Next loop will adjust.
+        For I = ImageList.Items.Count - 1 To 0 Step -1
+            ' A failed download does not stop the loop, and the statements after it still run.
+            On Error Resume Next
+            Dim strMessage As String = ""
+            strMessage = ImageList.Items(I)
+            strSource = ImageList.Items(I)
+            strtarget = ImageList.Items(I)
+
+            Call FindFileName(ImageList.Items(I))
+            ' Only the final path segment is joined to the folder, so the file lands directly in
+            ' lblDownFolder.
+            ReturnFile = LeafName(ReturnFile)
+            ' Existing names are prefixed with "ZX" until one is free. If "a.jpg" and "ZXa.jpg"
+            ' both exist, the result is "ZXZXa.jpg".
+            Do While Dir(lblDownFolder.Text & ReturnFile) <> ""
+                If Dir(lblDownFolder.Text & ReturnFile) <> "" Then
+                    ReturnFile = "ZX" & ReturnFile
+                End If
+            Loop
+
+            ' The folder text must end in a separator, as the default "C:\" does, because it is
+            ' joined to the file name directly.
+            WebClient1.DownloadFile(strSource, lblDownFolder.Text & ReturnFile)
+
+            ImageList.Items.Remove(ImageList.Items(I))
+
+        Next
+
+    End Sub
+
+    Private Function LeafName(ByVal strName As String) As String
+        If strName Is Nothing Then
+            Return ""
+        End If
+        ' With no separator, intSep is -1 and the whole string is kept.
+        Dim intSep As Integer = strName.LastIndexOfAny(New Char() {"\"c, "/"c, ":"c})
+        Dim strLeaf As String = strName.Substring(intSep + 1)
+        If strLeaf = "." Or strLeaf = ".." Then
+            Return ""
+        End If
+        Return strLeaf
+    End Function
+
+
+End Class
