@@ -15,7 +15,7 @@ Module Module1
 
     ''' <summary>
     ''' Sets ReturnPos to the 1-based position of the last slash, or 0 when there is none. Type "F"
-    ''' looks for a backslash and any other Type looks for a forward slash.
+    ''' looks for this machine's directory separator and any other Type looks for a forward slash.
     ''' </summary>
     Public Sub FindLastSlash(ByVal InputString As String, ByVal Type As String)
 
@@ -32,7 +32,7 @@ Module Module1
         ' Takes URL and return file Name only
         ' This info is passed to other SUBs through variable ReturnFile
 
-        If Type = "F" Then SlashChar = "\" Else SlashChar = "/"
+        If Type = "F" Then SlashChar = Path.DirectorySeparatorChar Else SlashChar = "/"
         Length = Len(InputString)
         For Count = 1 To Length
             SearchChar = Mid(InputString, Count, 1)
