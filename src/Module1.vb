@@ -78,10 +78,11 @@ Module Module1
 
         ' Use routine to extract HREF names, which are stored in AnchorList
         While NewPos <> 0
-            ' Once no further tag is found, NewPos becomes 0 and the calls that follow fail and
-            ' are skipped. One more entry is still added before the loop ends.
+            ' Once no further tag is found, or a tag has no closing ">", NewPos becomes 0 and the
+            ' calls that follow fail and are skipped. One more entry is still added before the loop ends.
             NewPos = InStr(OldPos, TempString, "<a")
             EndPos = InStr(NewPos, TempString, ">")
+            If EndPos = 0 Then NewPos = 0
 
             ' Create partial external file variable
             OutString = Mid(TempString, NewPos, EndPos - (NewPos + 1))
@@ -108,6 +109,7 @@ Module Module1
         While NewPos <> 0
             NewPos = InStr(OldPos, TempString, "<A")
             EndPos = InStr(NewPos, TempString, ">")
+            If EndPos = 0 Then NewPos = 0
 
             ' Create partial external file variable
             OutString = Mid(TempString, NewPos, EndPos - (NewPos + 1))
@@ -149,7 +151,7 @@ Module Module1
 
         ' Generate base name for Normalized File Name
 
-        TestNum = InStr(8, TempURL, "/") ' 7 is Min. length of HTTP://
+        TestNum = InStr(InStr(TempURL, "://") + 3, TempURL, "/") ' First slash after HTTP:// or HTTPS://
 
         If TestNum <> "0" Then
             TempURL = Microsoft.VisualBasic.Left(TempURL, TestNum - 1)
@@ -158,6 +160,8 @@ Module Module1
         ' Now we have cleaned filename we can use to compare with anchor links
 
         TempScreen = CT.frmMain.txtURL.Text
+        ' A query string is no part of the page's folder.
+        If InStr(TempScreen, "?") > 0 Then TempScreen = Microsoft.VisualBasic.Left(TempScreen, InStr(TempScreen, "?") - 1)
 
         ' Here we check for current page and strip it to root as we won't use it
         ' in the file compare.
@@ -165,9 +169,11 @@ Module Module1
         Dim CheckString As String
 
         CheckString = Microsoft.VisualBasic.Right(TempScreen, 4)
+        ' A name with a dot after the last slash past the site root is a page name too.
+        FindLastSlash(TempScreen, "U")
 
         If LCase(CheckString) = ".htm" Or LCase(CheckString) = "html" Or LCase(CheckString) = ".asp" Or _
-        LCase(CheckString) = ".cfm" Then
+        LCase(CheckString) = ".cfm" Or (ReturnPos > Len(TempURL) And InStr(ReturnPos, TempScreen, ".") > 0) Then
 
             ' We have an html filename instead of a directory or domain name
 
@@ -189,6 +195,9 @@ Module Module1
                 TempCommand = Microsoft.VisualBasic.Right(TempCommand, Len(TempCommand) - 2)
                 TempCommand = TempURL & TempCommand
                 CT.frmMain.AnchorList.Items(i) = TempCommand
+            ElseIf Left(TempCommand, 1) = "/" Then
+                ' A link from the site root also takes the base path
+                CT.frmMain.AnchorList.Items(i) = TempURL & TempCommand
             End If
         Next
 
@@ -198,7 +207,7 @@ Module Module1
             TestNum = UCase(Microsoft.VisualBasic.Left(CT.frmMain.AnchorList.Items(i), 7))
             TempCommand = CT.frmMain.AnchorList.Items(i)
             DotType = "Y"
-            If TestNum <> "HTTP://" Then
+            If TestNum <> "HTTP://" And UCase(Microsoft.VisualBasic.Left(TempCommand, 8)) <> "HTTPS://" Then
                 While DotType <> "N"
                     OutString = Left(TempCommand, 1)
                     If OutString = "." Then

@@ -20,9 +20,8 @@ Public Class frmMain
         intDotLoc = strMe.LastIndexOf("\")
         intDotLoc = intDotLoc + 1
         strExe = strMe.Substring(intDotLoc, strMe.Length - intDotLoc)
-        ' strmanifest is a bare file name, so both the existence check and the write resolve
-        ' against the current directory.
-        strmanifest = strExe & ".manifest"
+        ' The manifest is kept beside the executable, whatever the current directory.
+        strmanifest = strMe & ".manifest"
         If System.IO.File.Exists(strmanifest) Then
             Dim strAnswer As String 'We exit....if we have a .manifest file.
             strAnswer = "Y"
@@ -43,9 +42,9 @@ Public Class frmMain
             FilePut(1, "</dependency>" & vbCrLf)
             FilePut(1, "</assembly>" & vbCrLf)
             FileClose(1)
-            ' A manifest is read only when a process starts, so a new instance is launched by name
-            ' and this one ends.
-            Shell(strExe, AppWinStyle.NormalFocus, False)
+            ' A manifest is read only when a process starts, so a new instance is launched by its
+            ' full path and this one ends.
+            Shell(strMe, AppWinStyle.NormalFocus, False)
             End
         End If
     End Sub
@@ -105,7 +104,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        If UCase(Microsoft.VisualBasic.Left(txtURL.Text, 7)) <> "HTTP://" Then
+        If UCase(Microsoft.VisualBasic.Left(txtURL.Text, 7)) <> "HTTP://" And UCase(Microsoft.VisualBasic.Left(txtURL.Text, 8)) <> "HTTPS://" Then
             txtURL.Text = "http://" & txtURL.Text
         End If
 
@@ -113,7 +112,12 @@ Public Class frmMain
 
         ' temp.zxr is overwritten on every gather and loaded as plain text, so the raw page source
         ' is what gets parsed for anchors.
-        WebClient1.DownloadFile(txtURL.Text, "temp.zxr")
+        Try
+            WebClient1.DownloadFile(txtURL.Text, "temp.zxr")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.ApplicationModal, "ZXpicReaper")
+            Exit Sub
+        End Try
         Box1.LoadFile("temp.zxr", RichTextBoxStreamType.PlainText)
         StripAnchors()
 
@@ -168,6 +172,7 @@ Public Class frmMain
             MsgBox("You Have Not Gathered any Links", MsgBoxStyle.ApplicationModal, "ZXpicReaper")
             Exit Sub
         End If
+        If SelectedIndex = -1 Then Exit Sub
 
         ' One preview form is created and then reused for every later double-click.
         If CT.frmPreview Is Nothing Then
@@ -194,7 +199,7 @@ Public Class frmMain
         'because as we remove successful downloads, the count
         'that determines the end of the For Next loop will adjust.
         For I = ImageList.Items.Count - 1 To 0 Step -1
-            ' A failed download does not stop the loop, and the statements after it still run.
+            ' A failed download does not stop the loop, and its link stays on the list.
             On Error Resume Next
             Dim strMessage As String = ""
             strMessage = ImageList.Items(I)
@@ -217,7 +222,7 @@ Public Class frmMain
             ' joined to the file name directly.
             WebClient1.DownloadFile(strSource, lblDownFolder.Text & ReturnFile)
 
-            ImageList.Items.Remove(ImageList.Items(I))
+            If Err.Number = 0 Then ImageList.Items.Remove(ImageList.Items(I))
 
         Next
 

@@ -20,7 +20,12 @@ Public Class AxWebBrowser
         If URL = "about:blank" Then
             Image = Nothing
         Else
-            Load(URL)
+            ' As a browser shows an error page, a picture that can't be had shows ErrorImage.
+            Try
+                Load(URL)
+            Catch
+                Image = ErrorImage
+            End Try
         End If
     End Sub
 

@@ -71,22 +71,54 @@ Public Class JobTests
         Assert.Equal(New String() {site & "dir/pics/red.jpg", site & "dir/green.gif"}, Links(form))
     End Sub
 
-    <Fact>
-    Public Sub EachKindOfLinkBecomesAFullAddress()
+    Private Shared Function Normalize(ByVal source As String, ByVal address As String) As String()
         Dim form As frmMain = NewMain()
         CT.frmMain = form
-        form.Box1.Text = "<a href=""../up.jpg""> <a href=""./here.gif""> <A HREF=""/root.jpg""> <a href=""http://other/x.gif"">"
-        form.txtURL.Text = "http://host/dir/page.htm"
+        form.Box1.Text = source
+        form.txtURL.Text = address
         StripAnchors()
         NormalizeURL()
-        Assert.Equal(New String() {"http://host/up.jpg", "http://host/dir/here.gif", "http://other/x.gif", "http://host/dir/root.jpg"}, Links(form))
+        Return Links(form)
+    End Function
 
-        form.ImageList.Items.Clear()
-        form.Box1.Text = "<a href=""a.jpg"">"
-        form.txtURL.Text = "http://host/dir"
-        StripAnchors()
-        NormalizeURL()
-        Assert.Equal(New String() {"http://host/dir/a.jpg"}, Links(form))
+    <Fact>
+    Public Sub EachKindOfLinkBecomesAFullAddress()
+        Assert.Equal(New String() {"http://host/up.jpg", "http://host/dir/here.gif", "http://other/x.gif", "https://other/y.gif", "http://host/root.jpg"},
+                     Normalize("<a href=""../up.jpg""> <a href=""./here.gif""> <A HREF=""/root.jpg""> <a href=""http://other/x.gif""> <a href=""https://other/y.gif"">", "http://host/dir/page.htm"))
+        Assert.Equal(New String() {"http://host/dir/a.jpg"}, Normalize("<a href=""a.jpg"">", "http://host/dir"))
+        Assert.Equal(New String() {"https://host/up.jpg"}, Normalize("<a href=""../up.jpg"">", "https://host/dir/page.htm"))
+        Assert.Equal(New String() {"http://host/dir/a.jpg"}, Normalize("<a href=""a.jpg"">", "http://host/dir/show.php?path=a/b"))
+    End Sub
+
+    <Fact>
+    Public Sub ATagWithNoClosingBracketEndsTheSearch()
+        Dim found As String() = Nothing
+        ' Run apart, so that a search that never ends fails the test instead of hanging it.
+        Dim strip As New Threading.Thread(Sub() found = Normalize("<a href=""a.jpg""> <A HREF=""b.gif""> <a href=""c.gif"" <A HREF=""d.gif""", "http://host/"))
+        strip.IsBackground = True
+        strip.Start()
+        Assert.True(strip.Join(10000))
+        Assert.Equal(New String() {"http://host/a.jpg", "http://host/b.gif"}, found)
+    End Sub
+
+    <Fact>
+    Public Sub ASecureAddressIsFetchedAsTypedAndAFailedFetchIsShown()
+        ' Closes the message box that the failed fetch shows, and keeps its title.
+        Dim shown As String = Nothing
+        Dim answer As New Timer()
+        AddHandler answer.Tick, Sub()
+                                    For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                        If open.Modal Then
+                                            shown = open.Text
+                                            open.Close()
+                                        End If
+                                    Next
+                                End Sub
+        answer.Start()
+        Dim form As frmMain = Gather("https://127.0.0.1:1/index.html")
+        answer.Stop()
+        Assert.Equal("https://127.0.0.1:1/index.html", form.txtURL.Text)
+        Assert.Equal("ZXpicReaper", shown)
     End Sub
 
     <Fact>
@@ -102,13 +134,14 @@ Public Class JobTests
         Directory.CreateDirectory(folder)
         File.WriteAllText(folder & "red.jpg", "")
         Dim form As frmMain = Gather(Serve() & "index.html")
+        form.ImageList.Items.Add("http://127.0.0.1:1/gone.jpg")
         form.lblDownFolder.Text = folder
         Press(form, form.tbSave)
         Dim names As String() = Directory.GetFiles(folder).Select(AddressOf Path.GetFileName).ToArray()
         Array.Sort(names, StringComparer.Ordinal)
         Assert.Equal(New String() {"ZXred.jpg", "green.gif", "red.jpg"}, names)
         Assert.NotEqual(0, New FileInfo(folder & "ZXred.jpg").Length)
-        Assert.Empty(Links(form))
+        Assert.Equal(New String() {"http://127.0.0.1:1/gone.jpg"}, Links(form))
     End Sub
 
     <Fact>
@@ -124,6 +157,8 @@ Public Class JobTests
         Dim shown As String = Links(form)(0)
         Dim other As String = Links(form)(1)
         form.ImageList.Items.Add(shown)
+        ' With no entry selected, a double-click does nothing.
+        Fire(form.ImageList, "OnDoubleClick", EventArgs.Empty)
         form.ImageList.SelectedIndex = 0
         Fire(form.ImageList, "OnDoubleClick", EventArgs.Empty)
         Dim preview As frmPreview = CT.frmPreview
