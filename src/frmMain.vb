@@ -11,15 +11,9 @@ Public Class frmMain
 
         'Add any initialization after the InitializeComponent() call
 
-        Dim strmanifest, strMe, strExe As String
-        Dim intDotLoc As Integer
+        Dim strmanifest, strMe As String
 
         strMe = System.Windows.Forms.Application.ExecutablePath
-        ' The executable's leaf name is taken from its full path. For example, "C:\Tools\zx.exe"
-        ' has its last "\" at 8, so the name starts at 9 and strExe is "zx.exe".
-        intDotLoc = strMe.LastIndexOf("\")
-        intDotLoc = intDotLoc + 1
-        strExe = strMe.Substring(intDotLoc, strMe.Length - intDotLoc)
         ' The manifest is kept beside the executable, whatever the current directory.
         strmanifest = strMe & ".manifest"
         If System.IO.File.Exists(strmanifest) Then
