@@ -20,7 +20,7 @@ Public Class frmPreview
         Me.Left = 50
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
 
         ' The form is only hidden and reused, so blanking the browser keeps the previous image
         ' from showing when it opens again.
