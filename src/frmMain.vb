@@ -62,25 +62,25 @@ Public Class frmMain
             Case "tbCount"
                 Dim strMessage As String
                 strMessage = "You Have " & ImageList.Items.Count & " Links Gathered"
-                MsgBox(strMessage, 0, "ZXpicReaper")
+                MsgBox(strMessage, MsgBoxStyle.ApplicationModal, "ZXpicReaper")
             Case "tbAbout"
-                MsgBox("ZXpicReaper Version 2.0" & vbCr & vbCr & "Copyright 2002, Chris Doe", 0, "ZXpicReaper")
+                MsgBox("ZXpicReaper Version 2.0" & vbCr & vbCr & "Copyright 2002, Chris Doe", MsgBoxStyle.ApplicationModal, "ZXpicReaper")
             Case "tbHelp"
                 Help.ShowHelp(Me, "zxpicreaper.chm")
             Case "tbExit"
                 If ImageList.Items.Count <> 0 Then
                     Dim Msg As String
-                    Dim Style As Integer
+                    Dim Style As MsgBoxStyle
                     Dim Title As String
                     Dim Response As Microsoft.VisualBasic.MsgBoxResult
                     ' Define message.
                     Msg = "You Have Not Downloaded all Gathered Links." & vbCr & "Do You Want to Exit and Lose the Links?"
                     ' Define buttons and other characteristics.
-                    Style = 4
+                    Style = MsgBoxStyle.YesNo
                     Title = "ZXpicReaper"
                     ' Display message.
                     Response = MsgBox(Msg, Style, Title)
-                    ' Style 4 is MsgBoxStyle.YesNo, so only Yes or No can come back.
+                    ' With MsgBoxStyle.YesNo, only Yes or No can come back.
                     If Response = MsgBoxResult.Yes Then    ' User chose Yes.
                         End
                     Else    ' User chose No.
