@@ -17,8 +17,7 @@ Public Class frmMain
         ' The manifest is kept beside the executable, whatever the current directory.
         strmanifest = strMe & ".manifest"
         If System.IO.File.Exists(strmanifest) Then
-            Dim strAnswer As String 'We exit....if we have a .manifest file.
-            strAnswer = "Y"
+            'We exit....if we have a .manifest file.
             'This code REQUIRES a zxpicreaper.exe.manifest file to exist in order to
             'run. Can give Progress a better UI look.
             'Here I have taken it upon myself to create a Zxpicreaper.exe.manifest file,
@@ -180,10 +179,7 @@ Public Class frmMain
 
     Private Sub DownLoad()
         Dim strSource As String = "" 'Will hold a parsed individual image (return) from Images Array
-        Dim strtarget As String = ""
-        Dim strFile As String = "" 'Will hold a filename within image (return) str returned for saving 
         Dim I As Integer 'counter
-        Dim intPeriodLoc As Integer = 0 'will hold location of . for separating the file extension...Where . is
 
         If ImageList.Items.Count = 0 Then
             MsgBox("You Have Not Gathered any Links to Download", MsgBoxStyle.ApplicationModal, "ZXpicReaper")
@@ -195,10 +191,7 @@ Public Class frmMain
         For I = ImageList.Items.Count - 1 To 0 Step -1
             ' A failed download does not stop the loop, and its link stays on the list.
             On Error Resume Next
-            Dim strMessage As String = ""
-            strMessage = ImageList.Items(I)
             strSource = ImageList.Items(I)
-            strtarget = ImageList.Items(I)
 
             Call FindFileName(ImageList.Items(I))
             ' Only the final path segment is joined to the folder, so the file lands directly in
