@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Windows.Forms
-Imports System.Security.Permissions
-Imports System.DirectoryServices
 
 
 Module Module1
