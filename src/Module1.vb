@@ -166,15 +166,14 @@ Module Module1
         Dim CheckString As String
 
         CheckString = Microsoft.VisualBasic.Right(TempScreen, 4)
-        ' A name with a dot after the last slash past the site root is a page name too.
-        FindLastSlash(TempScreen, "U")
+        FindLastSlash(TempScreen, "U") ' Pass the first page URL to routine
 
+        ' A name with a dot after the last slash past the site root is a page name too.
         If LCase(CheckString) = ".htm" Or LCase(CheckString) = "html" Or LCase(CheckString) = ".asp" Or _
         LCase(CheckString) = ".cfm" Or (ReturnPos > Len(TempURL) And InStr(ReturnPos, TempScreen, ".") > 0) Then
 
             ' We have an html filename instead of a directory or domain name
 
-            FindLastSlash(TempScreen, "U") ' Pass the first page URL to routine
             TempScreen = Microsoft.VisualBasic.Left(TempScreen, ReturnPos)
 
 
